@@ -133,7 +133,7 @@ Partial Class NTNETForm
         'txtPort
         '
         Me.txtPort.Location = New System.Drawing.Point(332, 8)
-        Me.txtPort.MaxLength = 4
+        Me.txtPort.MaxLength = 5
         Me.txtPort.Name = "txtPort"
         Me.txtPort.Size = New System.Drawing.Size(42, 21)
         Me.txtPort.TabIndex = 62
@@ -142,7 +142,7 @@ Partial Class NTNETForm
         'txtHost
         '
         Me.txtHost.Location = New System.Drawing.Point(161, 8)
-        Me.txtHost.MaxLength = 9
+        Me.txtHost.MaxLength = 255
         Me.txtHost.Name = "txtHost"
         Me.txtHost.Size = New System.Drawing.Size(97, 21)
         Me.txtHost.TabIndex = 61

@@ -11,8 +11,10 @@ Public Class NTNETForm
         Dim strHostIP As String
         Dim lPort As Integer
         strHostIP = txtHost.Text
-        ' CInt throws InvalidCastException when the port box is not numeric.
-        lPort = CInt(txtPort.Text)
+        If Not Integer.TryParse(txtPort.Text, lPort) Then
+            listBox1.Items.Add("端口号无效:" & txtPort.Text)
+            Return
+        End If
         Rtn = NTNETAPI.NTNetConnect(strHostIP, lPort)
         If 0 <> Rtn Then
             listBox1.Items.Add("连接服务器失败:" & Rtn.ToString())
@@ -86,8 +88,9 @@ Public Class NTNETForm
         lCount = CLng(txtWlength.Text)
         sStr = txtWrite.Text
 
-        For I = 1 To txtWrite.TextLength Step 1
-            bRdBuf(CInt(I - 1)) = CByte(Asc(Mid(sStr, CInt(I), 1)))
+        Dim bText As Byte() = System.Text.Encoding.UTF8.GetBytes(sStr)
+        For I = 1 To Math.Min(bText.Length, bRdBuf.Length) Step 1
+            bRdBuf(CInt(I - 1)) = bText(CInt(I - 1))
         Next I
 
         Rtn = NTNETAPI.NTNetWrite(CInt(lStart), CInt(lCount), bRdBuf(0))
@@ -101,19 +104,26 @@ Public Class NTNETForm
 
     Private Sub btnLogout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLogout.Click
         Rtn = NTNETAPI.NTNetLogout()
+        If 0 <> Rtn Then
+            listBox1.Items.Add("加密锁登出失败 错误码为:" & Rtn.ToString())
+            Return
+        End If
         listBox1.Items.Add("加密锁登出!")
     End Sub
 
     Private Sub btnDisConnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDisConnect.Click
         Rtn = NTNETAPI.NTNetDisConnect()
-        listBox1.Items.Add("登出加密锁成功")
+        If 0 <> Rtn Then
+            listBox1.Items.Add("断开服务器失败:" & Rtn.ToString())
+            Return
+        End If
+        listBox1.Items.Add("成功断开服务器")
     End Sub
 
     Private Function ConvertByteArrayToString(ByVal byteArray As Byte()) As String
         Dim ascii As System.Text.Encoding = System.Text.Encoding.UTF8
-        ' The whole buffer is decoded, so unused zero bytes become U+0000 characters. For example,
-        ' a 32-character write leaves 97 trailing NULs in the logged text.
-        Dim constructedString As String = ascii.GetString(byteArray)
+        ' The whole buffer is decoded; its unused zero bytes at the end are trimmed.
+        Dim constructedString As String = ascii.GetString(byteArray).TrimEnd(ChrW(0))
         Return (constructedString)
     End Function
 

@@ -37,9 +37,24 @@ Public Class NTNETFormTests
         Return CStr(Log().Cast(Of Object)().LastOrDefault())
     End Function
 
+    ''' <summary>Types the text into the emptied box key by key, as a user does.</summary>
+    Private Sub TypeInto(ByVal name As String, ByVal text As String)
+        Dim textBox As TextBox = CType(Box(name), TextBox)
+        textBox.Clear()
+        For Each key As Char In text
+            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(textBox, {Message.Create(textBox.Handle, &H102, New IntPtr(AscW(key)), IntPtr.Zero)})
+        Next
+    End Sub
+
     <Fact>
     Public Sub NetInitConnects()
         Assert.Equal("成功连接服务器", Click("btnNetConnect"))
+    End Sub
+
+    <Fact>
+    Public Sub NetInitTakesAFullHostName()
+        TypeInto("txtHost", "dongle-server.example.com")
+        Assert.Equal("dongle-server.example.com", Box("txtHost").Text)
     End Sub
 
     <Fact>
@@ -50,7 +65,7 @@ Public Class NTNETFormTests
     <Fact>
     Public Sub GetGUIDShowsTheHardwareID()
         Assert.Equal("获取硬件唯一ID成功 GUID", Click("btnNetConnect", "btnNetFind", "btnGetGUID"))
-        Assert.Equal(server.HardwareID, Box("txtGUID").Text.TrimEnd(ChrW(0)))
+        Assert.Equal(server.HardwareID, Box("txtGUID").Text)
     End Sub
 
     <Fact>
@@ -63,7 +78,19 @@ Public Class NTNETFormTests
         Box("txtWrite").Text = "stored by a test"
         Assert.StartsWith("写内存区成功!", Click("btnNetConnect", "btnNetFind", "btnLogin", "btnWrite"))
         Assert.StartsWith("读取存储区数据成功!", Click("btnRead"))
-        Assert.Equal("stored by a test", Box("txtRead").Text.TrimEnd(ChrW(0)))
+        Assert.Equal("stored by a test", Box("txtRead").Text)
+    End Sub
+
+    <Fact>
+    Public Sub WriteStoresTextBeyondTheMemoryAndNonASCIIText()
+        Box("txtWrite").Text = StrDup(200, "x")
+        Assert.StartsWith("写内存区成功!", Click("btnNetConnect", "btnNetFind", "btnLogin", "btnWrite"))
+        Click("btnRead")
+        Assert.Equal(StrDup(128, "x"), Box("txtRead").Text)
+        Box("txtWrite").Text = "写入数据"
+        Assert.StartsWith("写内存区成功!", Click("btnWrite"))
+        Click("btnRead")
+        Assert.Equal("写入数据", Box("txtRead").Text)
     End Sub
 
     <Fact>
@@ -74,7 +101,7 @@ Public Class NTNETFormTests
 
     <Fact>
     Public Sub DisConnectEndsTheConnection()
-        Assert.Equal("登出加密锁成功", Click("btnNetConnect", "btnDisConnect"))
+        Assert.Equal("成功断开服务器", Click("btnNetConnect", "btnDisConnect"))
         Assert.Matches("^未找到加密锁,错误码为：-?[1-9]\d*$", Click("btnNetFind"))
     End Sub
 
