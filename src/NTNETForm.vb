@@ -70,7 +70,7 @@ Public Class NTNETForm
         Dim bRdBuf(128) As Byte
         lStart = CLng(txtRstart.Text)
         lCount = CLng(txtRlength.Text)
-        Rtn = NTNETAPI.NTNetRead(CInt(lStart), CInt(lCount), bRdBuf(0))
+        Rtn = NTNETAPI.NTNetRead(lStart, lCount, bRdBuf(0))
         If 0 <> Rtn Then
             listBox1.Items.Add("读取存储数据失败 错误码为:" & Rtn.ToString())
             Return
@@ -89,11 +89,11 @@ Public Class NTNETForm
         sStr = txtWrite.Text
 
         Dim bText As Byte() = System.Text.Encoding.UTF8.GetBytes(sStr)
-        For I = 1 To Math.Min(bText.Length, bRdBuf.Length) Step 1
-            bRdBuf(CInt(I - 1)) = bText(CInt(I - 1))
+        For I = 1 To Math.Min(bText.Length, bRdBuf.Length)
+            bRdBuf(I - 1) = bText(I - 1)
         Next I
 
-        Rtn = NTNETAPI.NTNetWrite(CInt(lStart), CInt(lCount), bRdBuf(0))
+        Rtn = NTNETAPI.NTNetWrite(lStart, lCount, bRdBuf(0))
         If 0 <> Rtn Then
             listBox1.Items.Add("写入内存区数据失败 错误码为:" & Rtn.ToString())
             Return
