@@ -83,22 +83,22 @@ Public Class NTNETForm
     Private Sub btnWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWrite.Click
         Dim lStart As Long
         Dim lCount As Long
-        Dim bRdBuf(128) As Byte
+        Dim bWrBuf(128) As Byte
         lStart = CLng(txtWstart.Text)
         lCount = CLng(txtWlength.Text)
         sStr = txtWrite.Text
 
         Dim bText As Byte() = System.Text.Encoding.UTF8.GetBytes(sStr)
-        For I = 1 To Math.Min(bText.Length, bRdBuf.Length)
-            bRdBuf(I - 1) = bText(I - 1)
+        For I = 1 To Math.Min(bText.Length, bWrBuf.Length)
+            bWrBuf(I - 1) = bText(I - 1)
         Next I
 
-        Rtn = NTNETAPI.NTNetWrite(lStart, lCount, bRdBuf(0))
+        Rtn = NTNETAPI.NTNetWrite(lStart, lCount, bWrBuf(0))
         If 0 <> Rtn Then
             listBox1.Items.Add("写入内存区数据失败 错误码为:" & Rtn.ToString())
             Return
         End If
-        sStr = ConvertByteArrayToString(bRdBuf)
+        sStr = ConvertByteArrayToString(bWrBuf)
         listBox1.Items.Add("写内存区成功! 写入数据为：" + sStr)
     End Sub
 
