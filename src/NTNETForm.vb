@@ -121,10 +121,8 @@ Public Class NTNETForm
     End Sub
 
     Private Function ConvertByteArrayToString(ByVal byteArray As Byte()) As String
-        Dim ascii As System.Text.Encoding = System.Text.Encoding.UTF8
         ' The whole buffer is decoded; its unused zero bytes at the end are trimmed.
-        Dim constructedString As String = ascii.GetString(byteArray).TrimEnd(ChrW(0))
-        Return (constructedString)
+        Return System.Text.Encoding.UTF8.GetString(byteArray).TrimEnd(ChrW(0))
     End Function
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
